@@ -89,7 +89,7 @@ Public Class ManagementConsoleForm
     Private Sub ListView_DoubleClick(sender As Object, e As EventArgs) Handles ShortcutList.DoubleClick
         ' Shows the wait cursor while the selected console is opened.
         FormSetting.WaitCursor(True, Me, Nothing)
-        ListViewDoubleClick(DirectCast(sender, ListView))
+        Module_Public.ListViewDoubleClick(DirectCast(sender, ListView))
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -1,9 +1,6 @@
 Imports System.Drawing.Drawing2D
 Imports System.Reflection
 Module Module_Public
-    Public systemDirectory As String = Environment.SystemDirectory
-    Public windowsDirectory As String = Environment.GetFolderPath(Environment.SpecialFolder.Windows)
-    Public programFile As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
     Public commonProgramFiles As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonProgramFiles)
 
     Public Sub WriteListView(listViewName As ListView,
@@ -37,8 +34,8 @@ Module Module_Public
         End If
         listViewItem1.ToolTipText = listViewItem1Str(3)
         Dim iconIndexI As Integer = 0
-        If listViewItem1Str(5) <> "" Then
-            ' A non-numeric icon index throws InvalidCastException here.
+        ' A non-numeric icon index leaves 0, the file's first icon.
+        If IsNumeric(listViewItem1Str(5)) Then
             iconIndexI = CType(listViewItem1Str(5), Integer)
         End If
         Dim iconL As Icon = W10MPCL.MyClsIcon.ExtractSpecifiedSizeIconByDPI(listViewItem1Str(4), iconIndexI, 32)

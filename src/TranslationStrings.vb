@@ -1,6 +1,6 @@
-Imports WMPCL.GetResourceStringFromFile
+Imports W10MPCL.GetResourceStringFromFile
 Imports System.IO
-Imports WMPCL
+Imports W10MPCL
 
 ''' <summary>
 ''' Holds one display label per tool category. Every field is filled once, in the constructor.

@@ -122,7 +122,7 @@ Public Class frmCMD
     Private Sub ListView_DoubleClick(sender As Object, e As EventArgs) Handles livCMD.DoubleClick
         ' The wait cursor covers the time the chosen entry takes to start.
         FormSetting.WaitCursor(True, Me, Nothing)
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_Public.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -1,5 +1,4 @@
 Imports W10MPCL
-Imports Winapp
 
 Public Class frmCPApplet
 
@@ -20,9 +19,9 @@ Public Class frmCPApplet
 
         Dim CPanelPath, Path_CP As String
         If DetectWindowsVersion.GetBuildVersion() >= 15063 Then
-            CPanelPath = WinappGeneral.SettingsFolderPathNew
+            CPanelPath = ModernApps.SettingsFolderPathNew
         Else
-            CPanelPath = WinappGeneral.SettingsFolderPath
+            CPanelPath = ModernApps.SettingsFolderPath
         End If
 
 
@@ -87,7 +86,7 @@ Public Class frmCPApplet
 
     Private Sub ListView_DoubleClick(sender As Object, e As EventArgs) Handles livCPApplet.DoubleClick
         FormSetting.WaitCursor(True, Me, Nothing)
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_Public.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -67,7 +67,7 @@ Public Class frmClassicCPI
         Call W10MPCL.FormSetting.WaitCursor(True, Me, Nothing)
         ' This lets the wait cursor paint before the item is opened on the UI thread.
         Application.DoEvents()
-        Call ListViewDoubleClick(CType(sender, ListView))
+        Call Module_GetItem.ListViewDoubleClick(CType(sender, ListView))
         Call W10MPCL.FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -202,7 +202,7 @@ Partial Public Class frmCommon
         '設定Cursor = WaitCursor
         FormSetting.WaitCursor(True, Me, Nothing)
         'Mouse DoubleClick Process
-        ListViewDoubleClick(sender)
+        Module_Public.ListViewDoubleClick(sender)
         '恢復Cursor
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub

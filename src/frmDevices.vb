@@ -56,7 +56,7 @@ Public Class frmDevices
         Call W10MPCL.FormSetting.WaitCursor(True, Me, Nothing)
         ' This lets the wait cursor show before the item is opened on the UI thread.
         Application.DoEvents()
-        Call ListViewDoubleClick(CType(sender, ListView))
+        Call Module_GetItem.ListViewDoubleClick(CType(sender, ListView))
         Call W10MPCL.FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -40,7 +40,7 @@ Public Class frmDisk
         FormSetting.WaitCursor(True, Me)
         ' Lets the wait cursor paint before the launch blocks the UI thread.
         Application.DoEvents()
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_GetItem.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me)
     End Sub
 

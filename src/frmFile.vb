@@ -49,7 +49,7 @@ Public Class frmFile
         FormSetting.WaitCursor(True, Me)
         ' Lets the wait cursor paint before the launch blocks the UI thread.
         Application.DoEvents()
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_GetItem.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me)
     End Sub
 

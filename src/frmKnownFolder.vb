@@ -53,7 +53,7 @@ Public Class frmKnownFolder
                                 iconIndex = m(1)
                             End If
                         Else
-                            iconPath = systemDirectory + "ImageRes.dll"
+                            iconPath = systemDirectory + "\ImageRes.dll"
                             iconIndex = "-69"
                         End If
 
@@ -78,7 +78,7 @@ Public Class frmKnownFolder
 
     Private Sub livKnownFolder_DoubleClick(sender As Object, e As EventArgs) Handles livKnownFolder.DoubleClick
         FormSetting.WaitCursor(True, Me, Nothing)
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_Public.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

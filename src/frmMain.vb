@@ -26,7 +26,7 @@ Public Class frmMain
         ImgInit.Show(Me)
         Application.DoEvents()
         MultiLanguage()
-        Me.Text = appTitle & " " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor
+        Me.Text = Module_Configure.appTitle & " " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor
 
         ' End stops the process at once if the Windows version check fails, another instance is
         ' running, or the registration check fails. It runs before initFinished is set, so no
@@ -45,7 +45,7 @@ Public Class frmMain
 
         ' Routing through the view-menu handler checks the right submenu item as well as setting
         ' viewMode. Both modes share one handler, told apart by the sender.
-        viewMode = ListViewMode
+        viewMode = Module_Configure.ListViewMode
         Select Case viewMode
             Case View.LargeIcon
                 btiViewLargeIcon_Click(biViewLargeIcon, Nothing)
@@ -92,7 +92,7 @@ Public Class frmMain
         ' Localised text is loaded only when the current language is not Chinese. Otherwise the
         ' built-in strings stay.
         If W10MPCL.MultiLanguage.CurrentLanguage <> W10MPCL.MultiLanguage.LanguageType.中文.ToString Then
-            appTitle = W10MPCL.MultiLanguage.AssemblyTitleUpdateLangText(1546)
+            Module_Configure.appTitle = W10MPCL.MultiLanguage.AssemblyTitleUpdateLangText(1546)
 
             W10MPCL.MultiLanguage.ComponentUpdateLangText(biCreateToDesktop, 819)
             W10MPCL.MultiLanguage.ComponentUpdateLangText(biAddToCM, 820)
@@ -239,7 +239,7 @@ Public Class frmMain
             ' The current view mode, sort order and search filter are reapplied to whichever list
             ' is now active.
             activedListViewName.View = viewMode
-            ListViewItemSorter.SortColumn(activedListViewName, 0, LastSortOrder)
+            ListViewItemSorter.SortColumn(activedListViewName, 0, Module_Configure.LastSortOrder)
             ' Calling tbxFind_TextChanged restarts the search timer, so the match count is
             ' recomputed for the new list.
             If tbxFind.Text <> "" Then tbxFind_TextChanged(Nothing, Nothing)
@@ -260,7 +260,7 @@ Public Class frmMain
     Private Sub btiAddToCM_Click(sender As Object, e As EventArgs) Handles biAddToCM.Click
         Dim selectedLVI As ListViewItem = activedListViewName.SelectedItems(0)
         Dim IsKnownFolder As Boolean = False
-        If activedListViewName.Name = "KnownFolderlistView1" Then IsKnownFolder = True
+        If activedListViewName.Name = "livKnownFolder" Then IsKnownFolder = True
         If AddToContextMenu(selectedLVI, IsKnownFolder) Then ShowHelpTip.ToastNotification(Me, str2, 3000, eToastPosition.MiddleCenter)
     End Sub
 
@@ -390,7 +390,7 @@ Public Class frmMain
         ' ListViewDoubleClick.
         For Each ctrl As Control In ActiveMdiChild.Controls
             If TypeOf ctrl Is ListView Then
-                ListViewDoubleClick(CType(ctrl, ListView))
+                Module_Public.ListViewDoubleClick(CType(ctrl, ListView))
             End If
         Next
     End Sub
@@ -405,10 +405,10 @@ Public Class frmMain
             bi.Checked = True
             If bi Is biViewLargeIcon Then
                 viewMode = View.LargeIcon
-                ListViewMode = View.LargeIcon
+                Module_Configure.ListViewMode = View.LargeIcon
             ElseIf bi Is biViewList Then
                 viewMode = View.List
-                ListViewMode = View.List
+                Module_Configure.ListViewMode = View.List
             End If
             ' Re-clicking the checked category applies the new view mode to its list.
             For Each bi1 As BaseItem In ipWindowsUtilities.Items
@@ -422,7 +422,7 @@ Public Class frmMain
 
     Private Sub biSort_Click(sender As Object, e As EventArgs) Handles biSort.Click
         ' The inverted order is stored so that later category switches sort the same way.
-        LastSortOrder = ListViewItemSorter.SortColumnInvertLastOrder(activedListViewName, 0, LastSortOrder)
+        Module_Configure.LastSortOrder = ListViewItemSorter.SortColumnInvertLastOrder(activedListViewName, 0, Module_Configure.LastSortOrder)
     End Sub
 
     Private Sub btiExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biClose.Click

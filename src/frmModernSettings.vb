@@ -31,7 +31,7 @@ Public Class frmModernSettings
         W10MPCL.FormSetting.WaitCursor(True, Me, Nothing)
         ' Lets the wait cursor paint before the blocking double-click work.
         Application.DoEvents()
-        ListViewDoubleClick(sender)
+        Module_GetItem.ListViewDoubleClick(sender)
         W10MPCL.FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

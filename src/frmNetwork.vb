@@ -80,7 +80,7 @@ Public Class frmNetwork
         Application.DoEvents()
 
         ' The cast holds because this handler is wired only to livNetwork.
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_GetItem.ListViewDoubleClick(CType(sender, ListView))
 
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub

@@ -176,7 +176,7 @@ Public Class frmOther
         ' The wait cursor is shown while ListViewDoubleClick launches the clicked entry and is
         ' reset afterwards.
         WaitCursor(True, Me, Nothing)
-        ListViewDoubleClick(sender)
+        Module_Public.ListViewDoubleClick(sender)
         WaitCursor(False, Me, Nothing)
     End Sub
 

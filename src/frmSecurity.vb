@@ -66,7 +66,7 @@ Public Class frmSecurity
         ' Lets the wait cursor paint before the opening call, which may block the UI thread.
         Application.DoEvents()
 
-        ListViewDoubleClick(sender)
+        Module_GetItem.ListViewDoubleClick(sender)
 
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub

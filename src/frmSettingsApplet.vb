@@ -87,7 +87,7 @@ Public Class frmSettingsApplet
         FormSetting.WaitCursor(True, Me, Nothing)
         ' Lets the wait cursor show before the blocking call.
         Application.DoEvents()
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_Public.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -50,7 +50,7 @@ Public Class frmShell
 
     Private Sub ListView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles livShell.DoubleClick
         FormSetting.WaitCursor(True, Me, Nothing)
-        ListViewDoubleClick(CType(sender, ListView))
+        Module_Public.ListViewDoubleClick(CType(sender, ListView))
         FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 

@@ -139,7 +139,7 @@ Public Class frmSystem
         WaitCursor(True, Me)
         ' Lets the wait cursor be drawn before the possibly slow launch blocks the UI thread.
         Application.DoEvents()
-        ListViewDoubleClick(sender)
+        Module_GetItem.ListViewDoubleClick(sender)
         WaitCursor(False, Me)
     End Sub
 

@@ -203,7 +203,7 @@ Public Class frmWindowsApps
         WaitCursor(True, Me)
         ' Lets the wait cursor paint before the launch call blocks the UI thread.
         Application.DoEvents()
-        Call ListViewDoubleClick(sender)
+        Call Module_Public.ListViewDoubleClick(sender)
         WaitCursor(False, Me)
     End Sub
 

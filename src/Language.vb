@@ -1,0 +1,30 @@
+''' <summary>
+''' 預設 (zh_TW) 字串，其他語系由 frmOther 依文字編號取代。
+''' </summary>
+Module Language
+    Public Const strOther As String = "資源回收筒操作"
+    Public Const strRelativeTools As String = "相關工具"
+    Public Const strControlPanel As String = "控制台"
+    Public Const strWIRELESSCONNECTION As String = "WIFI連線"
+    Public Const strSystem As String = "系統"
+    Public Const strDefaultPrograms As String = "預設程式"
+    Public Const strToneChanger As String = "音調變換"
+    Public Const strFontSetting As String = "ClearType 字型微調精靈"
+    Public Const strDefragmenter As String = "磁碟重組公用程式"
+    Public Const strKeyboard As String = "鍵盤"
+    Public Const strGodMode As String = "上帝模式"
+    Public Const strGoogleChrome As String = "Google Chrome"
+    Public Const strCalculator As String = "小算盤"
+    Public Const strOffice2013 As String = "Microsoft Office"
+    Public Const strTheSystemTrace As String = "系統追蹤"
+    Public Const strMicrosoftManagementConsole As String = "Microsoft 管理主控台"
+    Public Const strWindowsTaskManagement As String = "Windows 工作管理"
+    Public Const strTaskManagerCMD As String = "Windows 工作管理 (命令列)"
+    Public Const strAutoPlay As String = "自動播放"
+    Public Const strCredentialRoaming As String = "認證漫遊"
+    Public Const strCertificate As String = "憑證"
+    Public Const strCloudDesktopManagement As String = "雲端桌面管理"
+    Public Const strCheckOut_DirectX As String = "檢查 DirectX"
+    Public Const strCleanTheFolder As String = "清理資料夾"
+    Public Const strInternetExplorer As String = "Internet Explorer"
+End Module
