@@ -291,20 +291,20 @@ Public Class frmMain
 
     ''' <summary>
     ''' The item's columns are: 1 is the target, 2 the arguments, 4 the icon file and 5 the icon
-    ''' index. Any failure returns "", including a non-numeric column 5 or a name that is invalid in
-    ''' a file path. For example, "Notepad" on the desktop gives "&lt;Desktop&gt;\Notepad.lnk", and
-    ''' an existing file with that name is passed on to the same path.
+    ''' index, where a non-numeric one gives 0, the file's first icon. Any failure returns "", such as
+    ''' a name that is invalid in a file path. For example, "Notepad" on the desktop gives
+    ''' "&lt;Desktop&gt;\Notepad.lnk", and an existing file with that name is passed on to the same path.
     ''' </summary>
     Private Function CreateShortcut(ByVal Location As String, ByVal ObjLVI As ListViewItem) As String
         Try
             Dim TargetFileName$ = Location & "\" & ObjLVI.Text & ".lnk"
             If Not ObjLVI.SubItems(4).Text = "" Then
                 If W10MPCL.Shortcut.CreateShortcut(TargetFileName, ObjLVI.SubItems(1).Text, ObjLVI.SubItems(2).Text, ObjLVI.SubItems(4).Text, _
-                                       CType(ObjLVI.SubItems(5).Text, Integer), "", "", Keys.None, ProcessWindowStyle.Normal, cbiRunAsAdministrator.Checked) Then Return TargetFileName
+                                       CInt(Val(ObjLVI.SubItems(5).Text)), "", "", Keys.None, ProcessWindowStyle.Normal, cbiRunAsAdministrator.Checked) Then Return TargetFileName
             Else
                 ' When there is no icon file, the target itself supplies the icon.
                 If W10MPCL.Shortcut.CreateShortcut(TargetFileName, ObjLVI.SubItems(1).Text, ObjLVI.SubItems(2).Text, ObjLVI.SubItems(1).Text, _
-                                        CType(ObjLVI.SubItems(5).Text, Integer), "", "", Keys.None, ProcessWindowStyle.Normal, cbiRunAsAdministrator.Checked) Then Return TargetFileName
+                                        CInt(Val(ObjLVI.SubItems(5).Text)), "", "", Keys.None, ProcessWindowStyle.Normal, cbiRunAsAdministrator.Checked) Then Return TargetFileName
             End If
         Catch ex As Exception
         End Try

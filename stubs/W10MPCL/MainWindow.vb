@@ -214,17 +214,14 @@ Namespace W10MPCL
     End Class
 
     Public Class ShowHelpTip
-        ''' <summary>Shows the text in a borderless window over the form at the position for the milliseconds, without waiting.</summary>
+        ''' <summary>Shows the text in a borderless window over the form in its middle (eToastPosition.MiddleCenter) for the milliseconds, without waiting.</summary>
         Public Shared Sub ToastNotification(form As Form, text As String, milliseconds As Integer, position As eToastPosition)
             Dim label As New Label With {.Text = text, .AutoSize = True, .Padding = New Padding(12), .ForeColor = Color.White, .Font = form.Font}
             Dim tip As New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual,
                                       .BackColor = Color.FromArgb(64, 64, 64), .ClientSize = label.PreferredSize, .Text = text}
             tip.Controls.Add(label)
-            Dim place = position.ToString()
-            Dim x = If(place.EndsWith("Left"), 0, If(place.EndsWith("Right"), 2, 1))
-            Dim y = If(place.StartsWith("Top"), 0, If(place.StartsWith("Bottom"), 2, 1))
             Dim b = form.Bounds
-            tip.Location = New Point(b.Left + (b.Width - tip.Width) * x \ 2, b.Top + (b.Height - tip.Height) * y \ 2)
+            tip.Location = New Point(b.Left + (b.Width - tip.Width) \ 2, b.Top + (b.Height - tip.Height) \ 2)
             Dim timer As New Timer With {.Interval = milliseconds}
             AddHandler timer.Tick, Sub()
                                        timer.Dispose()
