@@ -207,6 +207,8 @@ Public Class frmMain
                 p.StartInfo.Arguments = PublicEnum.EnumBootArg.ShowWindowsApps.ToString
                 p.Start()
                 p.WaitForExit()
+                bi.Checked = False
+                lastPressButtonItem.Checked = True
             ElseIf bi Is biControlPanel Then
                 Try
                     Process.Start(Environment.SystemDirectory & "\control.exe")
@@ -244,7 +246,7 @@ Public Class frmMain
             ' recomputed for the new list.
             If tbxFind.Text <> "" Then tbxFind_TextChanged(Nothing, Nothing)
             ' Launcher buttons are never recorded, so lastPressButtonItem always names a category.
-            If bi IsNot biControlPanel AndAlso bi IsNot biSettings AndAlso bi IsNot biSettingsSecurity Then lastPressButtonItem = bi
+            If bi IsNot biControlPanel AndAlso bi IsNot biSettings AndAlso bi IsNot biSettingsSecurity AndAlso bi IsNot biWindowsApps Then lastPressButtonItem = bi
             FormSetting.WaitCursor(False, Me, Nothing)
         End If
     End Sub

@@ -5,13 +5,12 @@ Public Class Launchers
     <Fact>
     Sub WindowsAppsAndSecurityStartTheSuitesPrograms()
         ' In a child process, whose output shows what the stand-ins printed.
-        Dim apps = RunChild("SelectModeHelper.exe", "biShell biWindowsApps")
-        Assert.True(apps.Ended)
-        Assert.Matches("WindowsApps started with: ShowWindowsApps\s+checked: ", apps.Out)
-
-        Dim security = RunChild("SelectModeHelper.exe", "biShell biSettingsSecurity")
-        Assert.Contains("SecurityCenter started with: ", security.Out)
-        Assert.Contains("checked: biShell" & Environment.NewLine, security.Out)
+        ' Both are launchers: Shell Tools stays checked after each, and the View change re-opens it alone.
+        Dim child = RunChild("SelectModeHelper.exe", "biShell biWindowsApps,biSettingsSecurity,biViewList")
+        Assert.True(child.Ended)
+        Assert.Equal(1, Split(child.Out, "WindowsApps started with: ShowWindowsApps").Length - 1)
+        Assert.Contains("SecurityCenter started with: ", child.Out)
+        Assert.Equal(3, Split(child.Out, "checked: biShell" & Environment.NewLine).Length - 1)
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-' Tests of the category lists (jobs 3, 4, 6, 7, 8, 9) and the rules their entries follow.
+' Tests of the category lists (jobs 3, 4, 5, 6, 7, 8, 9) and the rules their entries follow.
 Imports W10MPCL
 
 Public Class Lists
@@ -73,6 +73,29 @@ Public Class Lists
             "<FolderType>Item</FolderType><IconPath>\f.ico,1</IconPath><PreferredAppID>F</PreferredAppID><InfoTip>Whole</InfoTip>"))
         Dim list = OpenList(Start("biCPApplets"))
         Assert.Equal({"Whole"}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    End Sub
+
+    <Fact>
+    Sub CommonListsTheConsolesWithADescriptionThenTheFixedToolsPresentAndRegistryEditor()
+        ' Windows' system folder is "" under Mono: the test points it at a folder of its own.
+        Dim system = Module_GetItem.SystemDirectory
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName)).FullName
+        Module_GetItem.SystemDirectory = folder
+        Try
+            Dim services = PlaceCopy(folder & "\services.msc", "WindowsApps.exe")
+            Dim calc = PlaceCopy(folder & "\calc.exe", "SecurityCenter.exe")
+            ' A console with no file description is left out.
+            Place(folder & "\disks.msc", "<MMC_ConsoleFile><VisualAttributes><Icon File=""\disks.dll"" Index=""3""/></VisualAttributes></MMC_ConsoleFile>")
+            RemoveLater(folder) ' after its files, which are removed first
+            Dim list = OpenList(Start("biCommon"))
+            Assert.Equal({services, Path.Combine(folder, "services.msc"), "", "", "", ""}, Columns(list.Items(0)))
+            Assert.Equal({services, folder & "\services.msc", "", "", folder & "\services.msc", "imageres.dll"}, Columns(list.Items(1)))
+            Assert.Equal({calc, folder & "\calc.exe", "", "", folder & "\calc.exe", "imageres.dll"}, Columns(list.Items(2)))
+            Assert.Equal({"登錄檔編輯程式(&R)", Module_GetItem.WindowsDirectory & "\regedit.exe", "", "", folder & "\mobsync.exe", "regedit.exe"}, Columns(list.Items(3)))
+            Assert.Equal(4, list.Items.Count)
+        Finally
+            Module_GetItem.SystemDirectory = system
+        End Try
     End Sub
 
     <Fact>
