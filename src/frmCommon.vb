@@ -23,6 +23,9 @@ Partial Public Class frmCommon
         ' Suspends repainting while the list is filled, and EndUpdate at the end of the method
         ' resumes it. Every item added in between stays inside that pair.
         livCommon.BeginUpdate()
+        ' The consoles of the system directory that have a fixed entry below are left to it, so
+        ' that none is listed twice.
+        Dim fixedConsoles() As String = {"rasmgmt.msc", "services.msc", "dpapimig.msc", "certlm.msc", "rsop.msc", "ddiagmt.msc", "lsdiagmt.msc", "dpapiimport.msc", "wsusscotool.msc", "comexp.msc", "eventvwr.msc"}
         ' Only .msc files directly in the system directory are found, because GetFiles without a
         ' search option does not look in subfolders. The order they are listed in is not
         ' guaranteed.
@@ -38,7 +41,7 @@ Partial Public Class frmCommon
             End If
             ' An .msc file with an empty description is skipped. The fixed entries below have no
             ' such check, so each one is written whatever its description lookup returns.
-            If sDescription <> "" Then WriteListView(livCommon, sDescription, item, "", "", sPath0, sPath1, ilCommonLarge, ilCommonSmall, Nothing)
+            If sDescription <> "" AndAlso Array.IndexOf(fixedConsoles, Path.GetFileName(item).ToLower) < 0 Then WriteListView(livCommon, sDescription, item, "", "", sPath0, sPath1, ilCommonLarge, ilCommonSmall, Nothing)
         Next
         ' Fixed entries appear in the list in the order of these calls, after the .msc files found
         ' above. Each one passes its own path as the icon source, with imageres.dll as the second

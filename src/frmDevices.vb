@@ -33,7 +33,7 @@ Public Class frmDevices
         ' The same executable is passed both as the item target and as the icon source.
         Call GetItem(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\Windows Media Player\wmplayer.exe", "播放清單和媒體櫃", livDevice, ilDevice, ilDeviceSmall, "", "WMP播放清單", False, Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\Windows Media Player\wmplayer.exe", "-1")
 
-        Call GetItem(SystemDirectory & "\hgcpl.dll", "印表機和掃描器", livDevice, ilDevice, ilDeviceSmall, "System.Devices.DeviceInterfaceClassGuid:=" & Chr(34) & "{6bdd1fc6-810f-11d2-863c-00c04fb9=84ed}" & Chr(34), "WindowsImageAcquisitionImportWizard", False, SystemDirectory & "\wiaacmgr.exe", "-1") 'CLSID_WiaPropertyPages
+        Call GetItem(SystemDirectory & "\hgcpl.dll", "印表機和掃描器", livDevice, ilDevice, ilDeviceSmall, "System.Devices.DeviceInterfaceClassGuid:=" & Chr(34) & "{6bdd1fc6-810f-11d2-863c-00c04fb984ed}" & Chr(34), "WindowsImageAcquisitionImportWizard", False, SystemDirectory & "\wiaacmgr.exe", "-1") 'CLSID_WiaPropertyPages
 
         Call GetItem(SystemDirectory & "\shell32.dll", "網路", livDevice, ilDevice, ilDeviceSmall, "", "CLSID_DriveTypeCDROM", False, "", "-1")
         Call GetItem(SystemDirectory & "\hgcpl.dll", "Windows Media Player 網路共用服務", livDevice, ilDevice, ilDeviceSmall, "shell32.dll,-277", "CLSID_Media_CenterServer_Media_Sharing", False, SystemDirectory & "\shell32.dll", "-1")

@@ -293,9 +293,10 @@ Public Class frmMain
 
     ''' <summary>
     ''' The item's columns are: 1 is the target, 2 the arguments, 4 the icon file and 5 the icon
-    ''' index, where a non-numeric one gives 0, the file's first icon. Any failure returns "", such as
-    ''' a name that is invalid in a file path. For example, "Notepad" on the desktop gives
-    ''' "&lt;Desktop&gt;\Notepad.lnk", and an existing file with that name is passed on to the same path.
+    ''' index, where a non-numeric one gives 0, the file's first icon. Any failure returns "". An
+    ''' error, such as a name that is invalid in a file path, shows its message first. For example,
+    ''' "Notepad" on the desktop gives "&lt;Desktop&gt;\Notepad.lnk", and an existing file with that
+    ''' name is passed on to the same path.
     ''' </summary>
     Private Function CreateShortcut(ByVal Location As String, ByVal ObjLVI As ListViewItem) As String
         Try
@@ -309,6 +310,7 @@ Public Class frmMain
                                         CInt(Val(ObjLVI.SubItems(5).Text)), "", "", Keys.None, ProcessWindowStyle.Normal, cbiRunAsAdministrator.Checked) Then Return TargetFileName
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Return ""
     End Function
@@ -376,13 +378,16 @@ Public Class frmMain
                     ' double-clicks.
                     subkey2.SetValue("", Application.StartupPath & "\" & PublicEnum.EnumActionType.Administrator.ToString & _
                      " " & ListViewDoubleClick_Argument1 & CommandString & ListViewDoubleClick_Argument2)
+                    subkey2.Close()
                 End If
             Else
                 Dim subkey2 As RegistryKey = key.CreateSubKey("Command")
                 If subkey2 IsNot Nothing Then
                     subkey2.SetValue("", CommandString)
+                    subkey2.Close()
                 End If
             End If
+            key.Close()
 
         End If
     End Sub

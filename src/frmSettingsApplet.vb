@@ -54,7 +54,7 @@ Public Class frmSettingsApplet
                 Dim strTitle As String
                 Dim strSettingIcon As String = MyClsAccessXML.ReadNodeValueByXMLnsURL(strXmlDoc, "SettingIcon", "urn:settings-namespace")
                 If strSettingIcon <> "" Then
-                    strTitle = GetResourceStringFromFile.GetResourceFromIndirectString(strSettingIcon)
+                    strTitle = GetResourceStringFromFile.GetResourceFromIndirectString(MyClsAccessXML.ReadNodeValueByXMLnsURL(strXmlDoc, "TitleProperty", "urn:settings-namespace"))
                     If strTitle <> "" Then
                         ' On these builds the XML file path is the argument passed to
                         ' SystemSettings.exe.

@@ -35,7 +35,7 @@ Public Class frmSystem
         GetSystemItemByClassID(ClassID.UserAccountControlSettingsClass, livSystem, ilSysCom, ilSysComSmall)
 
         GetItem(SystemDirectory & "\control.exe", ClsStr, livSystem, ilSysCom, ilSysComSmall,
-                "/name Microsoft.BackupAndRestoreCenter" & Environment.UserName, "Microsoft_Corporation",
+                "/name Microsoft.BackupAndRestoreCenter", "Microsoft_Corporation",
                 False, SystemDirectory & "\imageres.dll", "147") '備份和還原(Windows 7)
 
         GetItem(SystemDirectory & "\cmd.exe", "cmd", livSystem, ilSysCom, ilSysComSmall,

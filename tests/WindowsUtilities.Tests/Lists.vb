@@ -82,19 +82,61 @@ Public Class Lists
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName)).FullName
         Module_GetItem.SystemDirectory = folder
         Try
+            Dim firewall = PlaceCopy(folder & "\wf.msc", "WindowsApps.exe")
+            ' A console with a fixed entry is listed there alone.
             Dim services = PlaceCopy(folder & "\services.msc", "WindowsApps.exe")
             Dim calc = PlaceCopy(folder & "\calc.exe", "SecurityCenter.exe")
             ' A console with no file description is left out.
             Place(folder & "\disks.msc", "<MMC_ConsoleFile><VisualAttributes><Icon File=""\disks.dll"" Index=""3""/></VisualAttributes></MMC_ConsoleFile>")
             RemoveLater(folder) ' after its files, which are removed first
             Dim list = OpenList(Start("biCommon"))
-            Assert.Equal({services, Path.Combine(folder, "services.msc"), "", "", "", ""}, Columns(list.Items(0)))
+            Assert.Equal({firewall, Path.Combine(folder, "wf.msc"), "", "", "", ""}, Columns(list.Items(0)))
             Assert.Equal({services, folder & "\services.msc", "", "", folder & "\services.msc", "imageres.dll"}, Columns(list.Items(1)))
             Assert.Equal({calc, folder & "\calc.exe", "", "", folder & "\calc.exe", "imageres.dll"}, Columns(list.Items(2)))
             Assert.Equal({"登錄檔編輯程式(&R)", Module_GetItem.WindowsDirectory & "\regedit.exe", "", "", folder & "\mobsync.exe", "regedit.exe"}, Columns(list.Items(3)))
             Assert.Equal(4, list.Items.Count)
         Finally
             Module_GetItem.SystemDirectory = system
+        End Try
+    End Sub
+
+    <Fact>
+    Sub OtherVersionsListsOpenBackupAndRestoreAndThePrintersAndScannersByArgumentsThatNameThem()
+        Dim system = Module_GetItem.SystemDirectory
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName)).FullName
+        Module_GetItem.SystemDirectory = folder
+        Try
+            Place(folder & "\control.exe", "")
+            Place(folder & "\hgcpl.dll", "")
+            RemoveLater(folder)
+            frmSystem.objFrmMain = Start()
+            frmDevices.objFrmMain = frmSystem.objFrmMain
+            Dim systemList As New frmSystem, devices As New frmDevices
+            systemList.Show()
+            devices.Show()
+            Dim argument = Function(list As ListView, name As String) list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = name).SubItems(2).Text
+            Assert.Equal("/name Microsoft.BackupAndRestoreCenter", argument(systemList.livSystem, ClsStr))
+            Dim filter = argument(devices.livDevice, "印表機和掃描器")
+            Assert.StartsWith("System.Devices.DeviceInterfaceClassGuid:=""", filter)
+            Assert.True(Guid.TryParseExact(filter.Split(""""c)(1), "B", Nothing), filter)
+        Finally
+            Module_GetItem.SystemDirectory = system
+        End Try
+    End Sub
+
+    <Fact>
+    Sub OlderBuildsTitleEachSettingsPageByItsTitleNotItsIcon()
+        Place(ModernApps.SettingsFolderPath & "\display.xml",
+              "<Setting xmlns=""urn:settings-namespace""><SettingIcon>imageres.dll,-27</SettingIcon><TitleProperty>Display</TitleProperty></Setting>")
+        Dim version = "SOFTWARE\Microsoft\Windows NT\CurrentVersion"
+        SetValues(Registry.LocalMachine, version, "CurrentBuildNumber", "14393")
+        Try
+            frmSettingsApplet.objFrmMain = Start()
+            Dim settings As New frmSettingsApplet
+            settings.Show()
+            Assert.Equal({"Display"}, settings.livSettingsApplet.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Finally
+            SetValues(Registry.LocalMachine, version, "CurrentBuildNumber", "19045")
         End Try
     End Sub
 
