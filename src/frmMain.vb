@@ -293,10 +293,9 @@ Public Class frmMain
 
     ''' <summary>
     ''' The item's columns are: 1 is the target, 2 the arguments, 4 the icon file and 5 the icon
-    ''' index, where a non-numeric one gives 0, the file's first icon. Any failure returns "". An
-    ''' error, such as a name that is invalid in a file path, shows its message first. For example,
-    ''' "Notepad" on the desktop gives "&lt;Desktop&gt;\Notepad.lnk", and an existing file with that
-    ''' name is passed on to the same path.
+    ''' index, where a non-numeric one gives 0, the file's first icon. Any failure returns "", such as
+    ''' a name that is invalid in a file path. For example, "Notepad" on the desktop gives
+    ''' "&lt;Desktop&gt;\Notepad.lnk", and an existing file with that name is passed on to the same path.
     ''' </summary>
     Private Function CreateShortcut(ByVal Location As String, ByVal ObjLVI As ListViewItem) As String
         Try
