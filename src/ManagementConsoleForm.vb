@@ -15,7 +15,7 @@ Public Class ManagementConsoleForm
     Dim shellPath As String = Environment.SystemDirectory & EncodedStringTable.GetString(5323)
     Dim str1 As String = GetResourceStringFromFile.GetResourceFromStringID(shellPath, 24432, EncodedStringTable.GetString(5348))
     Dim str2 As String = GetResourceStringFromFile.GetResourceFromStringID(shellPath, 24309, EncodedStringTable.GetString(5397))
-    Private Sub frmFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ManagementConsoleForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Must run before any item is added. Changing an ImageList's ImageSize discards the images
         ' it already holds.
         Call SetControlProperty()
@@ -97,11 +97,11 @@ Public Class ManagementConsoleForm
     ''' Runs on every selection change, including when the selection is cleared, so the main
     ''' window's buttons follow the list.
     ''' </summary>
-    Sub livMMC_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ShortcutList.SelectedIndexChanged
+    Sub ShortcutList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ShortcutList.SelectedIndexChanged
         Call o_frmMain.SetButtonStatus(ShortcutList)
     End Sub
 
-    Private Sub livMMC_Click(sender As Object, e As EventArgs) Handles ShortcutList.Click
+    Private Sub ShortcutList_Click(sender As Object, e As EventArgs) Handles ShortcutList.Click
         Call ListViewClickReturnValue(ShortcutList)
     End Sub
 End Class

@@ -6,7 +6,7 @@ Public Class frmCMD
     ''' </summary>
     Public Shared o_frmMain As frmMain
 
-    Private Sub frmFile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmCMD_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetControlProperty()
         ' o_frmMain must be set before this form loads, or this call throws a
         ' NullReferenceException.

@@ -7,7 +7,7 @@ Public Class frmCPApplet
 #End Region
 
 #Region "Form Events"
-    Private Sub frmClassicCPI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCPApplet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Runs before any icons are loaded, because changing an ImageList's ImageSize discards the
         ' images it already holds.
         SetControlProperty()
@@ -93,13 +93,13 @@ Public Class frmCPApplet
 #End Region
 
 #Region "Form Selected Index changed"
-    Public Sub livClassicCPI_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livCPApplet.SelectedIndexChanged
+    Public Sub livCPApplet_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livCPApplet.SelectedIndexChanged
         o_frmMain.SetButtonStatus(livCPApplet)
     End Sub
 #End Region
 
 #Region "Form Click"
-    Private Sub livClassicCPI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livCPApplet.Click
+    Private Sub livCPApplet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livCPApplet.Click
         ListViewClickReturnValue(livCPApplet)
     End Sub
 #End Region

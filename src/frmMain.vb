@@ -160,7 +160,7 @@ Public Class frmMain
         End
     End Sub
 
-    Private Sub ItemPanel1_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub ipWindowsUtilities_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles ipWindowsUtilities.ItemClick
         ' Only ButtonItems act. Clicks on the search box container are ignored.
         If TypeOf sender Is ButtonItem Then
@@ -181,7 +181,7 @@ Public Class frmMain
             ElseIf bi Is biMMC Then
                 FormSetting.LoadActivateMDIForm(o_frmMMC, Me)
                 activedListViewName = o_frmMMC.ShortcutList
-                o_frmMMC.livMMC_SelectedIndexChanged(Nothing, Nothing)
+                o_frmMMC.ShortcutList_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biCMD Then
                 FormSetting.LoadActivateMDIForm(o_frmCMD, Me)
                 activedListViewName = o_frmCMD.livCMD
@@ -193,7 +193,7 @@ Public Class frmMain
             ElseIf bi Is biCPApplets Then
                 FormSetting.LoadActivateMDIForm(o_frmCPApplet, Me)
                 activedListViewName = o_frmCPApplet.livCPApplet
-                o_frmCPApplet.livClassicCPI_SelectedIndexChanged(Nothing, Nothing)
+                o_frmCPApplet.livCPApplet_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biKnownFolder Then
                 FormSetting.LoadActivateMDIForm(o_frmKnownFolder, Me)
                 activedListViewName = o_frmKnownFolder.livKnownFolder
@@ -419,7 +419,7 @@ Public Class frmMain
             ' Re-clicking the checked category applies the new view mode to its list.
             For Each bi1 As BaseItem In ipWindowsUtilities.Items
                 If TypeOf bi1 Is ButtonItem AndAlso CType(bi1, ButtonItem).Checked Then
-                    ItemPanel1_ItemClick(bi1, Nothing)
+                    ipWindowsUtilities_ItemClick(bi1, Nothing)
                     Exit For
                 End If
             Next

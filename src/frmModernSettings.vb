@@ -35,7 +35,7 @@ Public Class frmModernSettings
         W10MPCL.FormSetting.WaitCursor(False, Me, Nothing)
     End Sub
 
-    Public Sub livModernApp_SelectedIndexChanged(sender As Object, e As EventArgs) Handles livModernSettings.SelectedIndexChanged
+    Public Sub livModernSettings_SelectedIndexChanged(sender As Object, e As EventArgs) Handles livModernSettings.SelectedIndexChanged
         objFrmMain.SetButtonStatus(livModernSettings)
     End Sub
 End Class

@@ -7,7 +7,7 @@ Public Class frmNetwork
     ''' </summary>
     Public Shared objFrmMain As frmMain
 
-    Private Sub frmSystem_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmNetwork_Load(sender As Object, e As EventArgs) Handles MyBase.Load
       FormSetting.SetFormAllControlsFontSize(Me)
 
         ' Must run before any items are added, because changing an ImageList's ImageSize clears

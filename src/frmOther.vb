@@ -18,7 +18,7 @@ Public Class frmOther
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmCMD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOther_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Keep this order: the icon lists are resized in SetControlProperty before WriteListView
         ' adds any icons, so every entry's icon is added at the scaled size.
         MultiLanguage()

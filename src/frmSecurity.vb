@@ -7,7 +7,7 @@ Public Class frmSecurity
     ''' </summary>
     Public Shared objFrmMain As frmMain
 
-    Private Sub frmFile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSecurity_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FormSetting.SetFormAllControlsFontSize(Me)
         ' Scaling must happen before any item is added: changing an ImageList's ImageSize clears
         ' the images it already holds, so icons added earlier would be lost.

@@ -10,7 +10,7 @@ Public Class frmSettingsApplet
     ''' <summary>
     ''' objFrmMain must be set before this form loads, or the next calls fail.
     ''' </summary>
-    Private Sub frmModernSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSettingsApplet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetDPIScale()
         objFrmMain.CreateContextMenu(livSettingsApplet)
         livSettingsApplet.BeginUpdate()

@@ -4,7 +4,7 @@ Public Class frmShell
 
     Public Shared o_frmMain As frmMain
 
-    Private Sub frmSystem_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub frmShell_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         SetControlProperty()
 

@@ -13,7 +13,7 @@ Public Class frmWindowsApps
     ''' appear in call order. The number after the icon path runs 0 to 21 by position in this list
     ''' and does not shift when an entry is skipped.
     ''' </summary>
-    Private Sub frmModernApps_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmWindowsApps_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Runs before any rows are added because changing an ImageList's ImageSize clears the
         ' images it already holds.
         SetDPIScale()
