@@ -13,13 +13,13 @@ Public Class frmMain
     Dim o_frmCPApplet As frmCPApplet
     Dim o_frmKnownFolder As frmKnownFolder
     Dim viewMode As View
-    Dim activedListViewName As ListView
+    Dim activeListView As ListView
     Dim lastPressButtonItem As ButtonItem
-    Dim str1 As String = "已创建到桌面"
-    Dim str2 As String = "已添加到右键菜单"
-    Dim str3 As String = "已固定到任务栏"
-    Dim str4 As String = "已固定到开始屏幕"
-    Dim str5 As String = "Microsoft 管理控制台"
+    Dim strCreatedToDesktop As String = "已创建到桌面"
+    Dim strAddedToContextMenu As String = "已添加到右键菜单"
+    Dim strPinnedToTaskbar As String = "已固定到任务栏"
+    Dim strPinnedToStartScreen As String = "已固定到开始屏幕"
+    Dim strManagementConsole As String = "Microsoft 管理控制台"
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim ImgInit As New frmInitializing
@@ -119,14 +119,14 @@ Public Class frmMain
 
             W10MPCL.MultiLanguage.TextBoxXWatermarkUpdateLangText(tbxFind, 870)
 
-            W10MPCL.MultiLanguage.StringUpdateLangText(str1, 947)
-            W10MPCL.MultiLanguage.StringUpdateLangText(str2, 948)
-            W10MPCL.MultiLanguage.StringUpdateLangText(str3, 949)
-            W10MPCL.MultiLanguage.StringUpdateLangText(str4, 950)
-            ' The MMC button uses mmc.exe's file description, with str5 as the fallback. The
-            ' "(&M)" accelerator marker is stripped from it.
-            str5 = FileDirectoryInfo.GetFileDescriptoin(Environment.SystemDirectory & "\mmc.exe", str5)
-            biMMC.Text = str5.Replace("(&M)", "").Trim
+            W10MPCL.MultiLanguage.StringUpdateLangText(strCreatedToDesktop, 947)
+            W10MPCL.MultiLanguage.StringUpdateLangText(strAddedToContextMenu, 948)
+            W10MPCL.MultiLanguage.StringUpdateLangText(strPinnedToTaskbar, 949)
+            W10MPCL.MultiLanguage.StringUpdateLangText(strPinnedToStartScreen, 950)
+            ' The MMC button uses mmc.exe's file description, with strManagementConsole as the
+            ' fallback. The "(&M)" accelerator marker is stripped from it.
+            strManagementConsole = FileDirectoryInfo.GetFileDescriptoin(Environment.SystemDirectory & "\mmc.exe", strManagementConsole)
+            biMMC.Text = strManagementConsole.Replace("(&M)", "").Trim
         End If
     End Sub
 
@@ -172,35 +172,35 @@ Public Class frmMain
                 ' Calling the child list's selection handler directly updates the toolbar state
                 ' from the newly active list.
                 FormSetting.LoadActivateMDIForm(o_frmShell, Me)
-                activedListViewName = o_frmShell.livShell
+                activeListView = o_frmShell.livShell
                 o_frmShell.livShell_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biCommon Then
                 FormSetting.LoadActivateMDIForm(o_frmCommon, Me)
-                activedListViewName = o_frmCommon.livCommon
+                activeListView = o_frmCommon.livCommon
                 o_frmCommon.livCommon_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biMMC Then
                 FormSetting.LoadActivateMDIForm(o_frmMMC, Me)
-                activedListViewName = o_frmMMC.ShortcutList
+                activeListView = o_frmMMC.ShortcutList
                 o_frmMMC.ShortcutList_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biCMD Then
                 FormSetting.LoadActivateMDIForm(o_frmCMD, Me)
-                activedListViewName = o_frmCMD.livCMD
+                activeListView = o_frmCMD.livCMD
                 o_frmCMD.livCMD_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biOther Then
                 FormSetting.LoadActivateMDIForm(o_frmOther, Me)
-                activedListViewName = o_frmOther.livOther
+                activeListView = o_frmOther.livOther
                 o_frmOther.livOther_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biCPApplets Then
                 FormSetting.LoadActivateMDIForm(o_frmCPApplet, Me)
-                activedListViewName = o_frmCPApplet.livCPApplet
+                activeListView = o_frmCPApplet.livCPApplet
                 o_frmCPApplet.livCPApplet_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biKnownFolder Then
                 FormSetting.LoadActivateMDIForm(o_frmKnownFolder, Me)
-                activedListViewName = o_frmKnownFolder.livKnownFolder
+                activeListView = o_frmKnownFolder.livKnownFolder
                 o_frmKnownFolder.livKnownFolder_SelectedIndexChanged(Nothing, Nothing)
             ElseIf bi Is biWindowsApps Then
                 ' WaitForExit blocks the UI thread until WindowsApps.exe exits.
-                ' activedListViewName is unchanged, so the steps after this branch act on the
+                ' activeListView is unchanged, so the steps after this branch act on the
                 ' previous list.
                 Dim p As New Process
                 p.StartInfo.FileName = Application.StartupPath & "\WindowsApps.exe"
@@ -240,8 +240,8 @@ Public Class frmMain
 
             ' The current view mode, sort order and search filter are reapplied to whichever list
             ' is now active.
-            activedListViewName.View = viewMode
-            ListViewItemSorter.SortColumn(activedListViewName, 0, Module_Configure.LastSortOrder)
+            activeListView.View = viewMode
+            ListViewItemSorter.SortColumn(activeListView, 0, Module_Configure.LastSortOrder)
             ' Calling tbxFind_TextChanged restarts the search timer, so the match count is
             ' recomputed for the new list.
             If tbxFind.Text <> "" Then tbxFind_TextChanged(Nothing, Nothing)
@@ -254,37 +254,37 @@ Public Class frmMain
     Sub btiCreateToDesktop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biCreateToDesktop.Click
         ' SelectedItems(0) assumes a selection. SetButtonStatus enables this button only when one
         ' exists.
-        Dim selectedLVI As ListViewItem = activedListViewName.SelectedItems(0)
+        Dim selectedLVI As ListViewItem = activeListView.SelectedItems(0)
         Dim location As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-        If Not CreateShortcut(location, selectedLVI) = "" Then ShowHelpTip.ToastNotification(Me, str1, 3000, eToastPosition.MiddleCenter)
+        If Not CreateShortcut(location, selectedLVI) = "" Then ShowHelpTip.ToastNotification(Me, strCreatedToDesktop, 3000, eToastPosition.MiddleCenter)
     End Sub
 
     Private Sub btiAddToCM_Click(sender As Object, e As EventArgs) Handles biAddToCM.Click
-        Dim selectedLVI As ListViewItem = activedListViewName.SelectedItems(0)
+        Dim selectedLVI As ListViewItem = activeListView.SelectedItems(0)
         Dim IsKnownFolder As Boolean = False
-        If activedListViewName.Name = "livKnownFolder" Then IsKnownFolder = True
-        If AddToContextMenu(selectedLVI, IsKnownFolder) Then ShowHelpTip.ToastNotification(Me, str2, 3000, eToastPosition.MiddleCenter)
+        If activeListView.Name = "livKnownFolder" Then IsKnownFolder = True
+        If AddToContextMenu(selectedLVI, IsKnownFolder) Then ShowHelpTip.ToastNotification(Me, strAddedToContextMenu, 3000, eToastPosition.MiddleCenter)
     End Sub
 
 
     Private Sub btiPinToTaskbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biPinToTaskbar.Click
         FormSetting.WaitCursor(True, Me, sender)
-        Dim selectedLVI As ListViewItem = activedListViewName.SelectedItems(0)
+        Dim selectedLVI As ListViewItem = activeListView.SelectedItems(0)
         ' The shortcut used for pinning is created in the user temp folder. The start-screen path
         ' deletes its copy after pinning; this one does not.
         Dim filepath As String = CreateShortcut(KnownFolder.Folder_UserTemp, selectedLVI)
         If filepath <> "" Then
-            If Pin.PinItem(filepath, Pin.PinType.Taskbar) = True Then ShowHelpTip.ToastNotification(Me, str3, 3000, eToastPosition.MiddleCenter)
+            If Pin.PinItem(filepath, Pin.PinType.Taskbar) = True Then ShowHelpTip.ToastNotification(Me, strPinnedToTaskbar, 3000, eToastPosition.MiddleCenter)
         End If
         FormSetting.WaitCursor(False, Me, sender)
     End Sub
 
     Private Sub btiPinToStartScreen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biPinToStartScreen.Click
         FormSetting.WaitCursor(True, Me, sender)
-        Dim selectedLVI As ListViewItem = activedListViewName.SelectedItems(0)
+        Dim selectedLVI As ListViewItem = activeListView.SelectedItems(0)
         Dim filepath As String = CreateShortcut(KnownFolder.Folder_UserTemp, selectedLVI)
         If filepath <> "" Then
-            If Pin.PinItem(filepath, Pin.PinType.StartMenu) = True Then ShowHelpTip.ToastNotification(Me, str4, 3000, eToastPosition.MiddleCenter)
+            If Pin.PinItem(filepath, Pin.PinType.StartMenu) = True Then ShowHelpTip.ToastNotification(Me, strPinnedToStartScreen, 3000, eToastPosition.MiddleCenter)
             ' The temp shortcut is deleted whether or not pinning succeeded.
             IO.File.Delete(filepath)
         End If
@@ -428,7 +428,7 @@ Public Class frmMain
 
     Private Sub biSort_Click(sender As Object, e As EventArgs) Handles biSort.Click
         ' The inverted order is stored so that later category switches sort the same way.
-        Module_Configure.LastSortOrder = ListViewItemSorter.SortColumnInvertLastOrder(activedListViewName, 0, Module_Configure.LastSortOrder)
+        Module_Configure.LastSortOrder = ListViewItemSorter.SortColumnInvertLastOrder(activeListView, 0, Module_Configure.LastSortOrder)
     End Sub
 
     Private Sub btiExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biClose.Click
@@ -472,7 +472,7 @@ Public Class frmMain
     Private Sub TimerFindText_Tick(sender As Object, e As EventArgs) Handles TimerFindText.Tick
         TimerFindText.Stop()
         ' The match count for the active list is shown as text on the search box's button.
-        tbxFind.ButtonCustom.Text = CStr(W10MPCL.SetListView.GetMatchedListViewItemCount(activedListViewName, tbxFind.Text, New Byte(0) {}))
+        tbxFind.ButtonCustom.Text = CStr(W10MPCL.SetListView.GetMatchedListViewItemCount(activeListView, tbxFind.Text, New Byte(0) {}))
     End Sub
 
 End Class

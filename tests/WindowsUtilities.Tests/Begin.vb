@@ -56,7 +56,7 @@ Public Module Begin
 
     ''' <summary>The list of the open category.</summary>
     Public Function OpenList(f As frmMain) As ListView
-        Return DirectCast(Member(f, "activedListViewName"), ListView)
+        Return DirectCast(Member(f, "activeListView"), ListView)
     End Function
 
     ''' <summary>Selects the entry with this text in the open list, as a user's click does.</summary>

@@ -24,7 +24,7 @@ Public Class Commands
         Assert.Equal("\imageres.dll", shortcut.Text(&H40))
         Assert.Equal(-109, shortcut.IconIndex)
         Assert.Equal(0, shortcut.Flags And &H2000)
-        Assert.NotNull(Toast(f, Member(f, "str1")))
+        Assert.NotNull(Toast(f, Member(f, "strCreatedToDesktop")))
 
         f.cbiRunAsAdministrator.RaiseClick()
         f.biCreateToDesktop.RaiseClick()
@@ -44,7 +44,7 @@ Public Class Commands
         f.biAddToCM.RaiseClick()
         Assert.Equal({"This PC", "\imageres.dll,-109", "Bottom", Nothing}, {"", "Icon", "Position", "HasLUAShield"}.Select(Function(n) GetValue(Registry.ClassesRoot, verb, n)))
         Assert.Equal("\explorer.exe shell:::" & SystemClassID.ThisPC, GetValue(Registry.ClassesRoot, verb & "\Command", ""))
-        Assert.NotNull(Toast(f, Member(f, "str2")))
+        Assert.NotNull(Toast(f, Member(f, "strAddedToContextMenu")))
 
         f.cbiRunAsAdministrator.RaiseClick()
         f.biAddToCM.RaiseClick()
@@ -66,12 +66,12 @@ Public Class Commands
         Dim temporary = RemoveLater(Path.Combine(Path.GetTempPath(), "This PC.lnk"))
         f.biPinToTaskbar.RaiseClick()
         Assert.Equal("\explorer.exe", ReadLink(Path.Combine(pinned, "TaskBar", "This PC.lnk")).Text(8))
-        Assert.NotNull(Toast(f, Member(f, "str3")))
+        Assert.NotNull(Toast(f, Member(f, "strPinnedToTaskbar")))
         Assert.True(IO.File.Exists(temporary))
 
         f.biPinToStartScreen.RaiseClick()
         Assert.Equal("\explorer.exe", ReadLink(Path.Combine(pinned, "StartMenu", "This PC.lnk")).Text(8))
-        Assert.NotNull(Toast(f, Member(f, "str4")))
+        Assert.NotNull(Toast(f, Member(f, "strPinnedToStartScreen")))
         Assert.False(IO.File.Exists(temporary))
     End Sub
 

@@ -100,7 +100,7 @@ Public Class Window
         Dim f = Build()
         Run(f, "MultiLanguage")
         GoOn(f, "biOther")
-        Assert.Equal({"Shell Folders", "Find it", "On the desktop"}, {f.biShell.Text, Member(f, "tbxFind").WatermarkText, Member(f, "str1")})
+        Assert.Equal({"Shell Folders", "Find it", "On the desktop"}, {f.biShell.Text, Member(f, "tbxFind").WatermarkText, Member(f, "strCreatedToDesktop")})
         Assert.Equal({"Bin", "Bin"}, {OpenList(f).Groups(0).Header, OpenList(f).Items(0).Text})
         f.Close()
 
