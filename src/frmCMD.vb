@@ -111,12 +111,12 @@ Public Class frmCMD
 
     Private Sub SetControlProperty()
         FormSetting.SetFormAllControlsFontSize(Me)
-        Dim fz As Single = FormSetting.GetScalingFactor()
+        Dim scalingFactor As Single = FormSetting.GetScalingFactor()
         ' Setting ImageSize clears an ImageList, so this must run before Load adds any icons. The
         ' new size is multiplied from the current one, so a second call would scale again; at a
         ' factor of 1.5 the 32 and 16 pixel designer sizes become 48 and 24.
-        ilCMDLarge.ImageSize = New Size(CInt(ilCMDLarge.ImageSize.Width * fz), CInt(ilCMDLarge.ImageSize.Height * fz))
-        ilCMDSmall.ImageSize = New Size(CInt(ilCMDSmall.ImageSize.Width * fz), CInt(ilCMDSmall.ImageSize.Height * fz))
+        ilCMDLarge.ImageSize = New Size(CInt(ilCMDLarge.ImageSize.Width * scalingFactor), CInt(ilCMDLarge.ImageSize.Height * scalingFactor))
+        ilCMDSmall.ImageSize = New Size(CInt(ilCMDSmall.ImageSize.Width * scalingFactor), CInt(ilCMDSmall.ImageSize.Height * scalingFactor))
 
     End Sub
     Private Sub ListView_DoubleClick(sender As Object, e As EventArgs) Handles livCMD.DoubleClick

@@ -26,21 +26,21 @@ Public Class frmClassicCPI
             Dim NSfile() As String = Directory.GetFiles(W10MPCL.ModernApps.SettingsFolderPath, cf)
             For Each xmlFile In NSfile
                 Try
-                    Dim FolderPath As String = ""
-                    Dim Filename As String = ""
+                    Dim IconFile As String = ""
+                    Dim IconIndex As String = ""
 
                     Dim ResourceName As String = W10MPCL.GetResourceStringFromFile.GetResourceFromIndirectString(W10MPCL.MyClsAccessXML.ReadNodeValueByXMLnsURL(xmlFile, "w10ms", "ResourceName"))
                     Dim Icon_Path As String = W10MPCL.MyClsAccessXML.ReadNodeValueByXMLnsURL(xmlFile, "w10ms", "Icon_Path")
                     ' Icon_Path has the form "file,index"; a value without a comma throws here,
                     ' and the Catch below skips that file.
                     If Icon_Path <> "" Then
-                        FolderPath = Icon_Path.Split(","c)(0)
-                        Filename = Icon_Path.Split(","c)(1)
+                        IconFile = Icon_Path.Split(","c)(0)
+                        IconIndex = Icon_Path.Split(","c)(1)
                     End If
 
                     If ResourceName <> "" Then
-                        If FolderPath <> "" AndAlso Filename <> "" Then
-                            Call GetItem(WindowsDirectory & "\Control.exe", ResourceName, livClassicCPI, ilClassicCPI, ilClassicCPISmall, xmlFile, "", False, FolderPath, Filename)
+                        If IconFile <> "" AndAlso IconIndex <> "" Then
+                            Call GetItem(WindowsDirectory & "\Control.exe", ResourceName, livClassicCPI, ilClassicCPI, ilClassicCPISmall, xmlFile, "", False, IconFile, IconIndex)
                         Else
                             ' With no usable icon path, the icon falls back to index -2 of
                             ' shell32.dll.

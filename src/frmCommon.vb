@@ -32,16 +32,16 @@ Partial Public Class frmCommon
         For Each item In Directory.GetFiles(systemDirectory, "*.msc")
             sDescription = GetFileDescriptoin(item, "")
             Dim alsResult As ArrayList = MyClsIcon.GetMSCFileIconIndex(item)
-            Dim sPath0 As String = "", sPath1 As String = ""
+            Dim sIconPath As String = "", sIconIndex As String = ""
             ' Icon paths are taken only when exactly two values come back. Any other count leaves
             ' both as empty strings.
             If alsResult.Count = 2 Then
-                sPath0 = alsResult(0)
-                sPath1 = alsResult(1)
+                sIconPath = alsResult(0)
+                sIconIndex = alsResult(1)
             End If
             ' An .msc file with an empty description is skipped. The fixed entries below have no
             ' such check, so each one is written whatever its description lookup returns.
-            If sDescription <> "" AndAlso Array.IndexOf(fixedConsoles, Path.GetFileName(item).ToLower) < 0 Then WriteListView(livCommon, sDescription, item, "", "", sPath0, sPath1, ilCommonLarge, ilCommonSmall, Nothing)
+            If sDescription <> "" AndAlso Array.IndexOf(fixedConsoles, Path.GetFileName(item).ToLower) < 0 Then WriteListView(livCommon, sDescription, item, "", "", sIconPath, sIconIndex, ilCommonLarge, ilCommonSmall, Nothing)
         Next
         ' Fixed entries appear in the list in the order of these calls, after the .msc files found
         ' above. Each one passes its own path as the icon source, with imageres.dll as the second
@@ -190,12 +190,12 @@ Partial Public Class frmCommon
         '字型大小設定
         FormSetting.SetFormAllControlsFontSize(Me)
         '圖示單位設定
-        Dim sinch As Single = FormSetting.GetScalingFactor()   '依不同的解析度取得倍數
+        Dim scalingFactor As Single = FormSetting.GetScalingFactor()   '依不同的解析度取得倍數
         ' Single times Integer gives a Single, which is converted back to an integer size. For
         ' example, a factor of 1.5 makes 32x32 into 48x48, and a factor of 1.25 makes it 40x40.
-        ilCommonLarge.ImageSize = New Size(ilCommonLarge.ImageSize.Width * sinch, ilCommonLarge.ImageSize.Height * sinch)
+        ilCommonLarge.ImageSize = New Size(ilCommonLarge.ImageSize.Width * scalingFactor, ilCommonLarge.ImageSize.Height * scalingFactor)
         ' With a factor of 1.5 the small list goes from 16x16 to 24x24.
-        ilCommonSmall.ImageSize = New Size(ilCommonSmall.ImageSize.Width * sinch, ilCommonSmall.ImageSize.Height * sinch)
+        ilCommonSmall.ImageSize = New Size(ilCommonSmall.ImageSize.Width * scalingFactor, ilCommonSmall.ImageSize.Height * scalingFactor)
     End Sub
 
     ''' <summary>

@@ -29,11 +29,11 @@ Public Class frmDisk
     End Sub
 
     Private Sub SetDPIScale()
-        Dim intScale As Single = DPI.GetDPIScale
+        Dim dpiScale As Single = DPI.GetDPIScale
 
         ' At a scale of 1.5, 32 becomes 48 and 16 becomes 24.
-        ilDisk.ImageSize = New Size(CInt(ilDisk.ImageSize.Width * intScale), CInt(ilDisk.ImageSize.Height * intScale))
-        ilDiskSmall.ImageSize = New Size(CInt(ilDiskSmall.ImageSize.Width * intScale), CInt(ilDiskSmall.ImageSize.Height * intScale))
+        ilDisk.ImageSize = New Size(CInt(ilDisk.ImageSize.Width * dpiScale), CInt(ilDisk.ImageSize.Height * dpiScale))
+        ilDiskSmall.ImageSize = New Size(CInt(ilDiskSmall.ImageSize.Width * dpiScale), CInt(ilDiskSmall.ImageSize.Height * dpiScale))
     End Sub
 
     Private Sub ListView_DoubleClick(sender As Object, e As EventArgs) Handles livDisk.DoubleClick

@@ -38,11 +38,11 @@ Public Class frmFile
     End Sub
 
     Private Sub SetDPIScale()
-        Dim intScale As Single = DPI.GetDPIScale
+        Dim dpiScale As Single = DPI.GetDPIScale
 
         ' At a scale of 1.25, 32 becomes 40 and 16 becomes 20.
-        ilFile.ImageSize = New Size(CInt(ilFile.ImageSize.Width * intScale), CInt(ilFile.ImageSize.Height * intScale))
-        ilFileSmall.ImageSize = New Size(CInt(ilFileSmall.ImageSize.Width * intScale), CInt(ilFileSmall.ImageSize.Height * intScale))
+        ilFile.ImageSize = New Size(CInt(ilFile.ImageSize.Width * dpiScale), CInt(ilFile.ImageSize.Height * dpiScale))
+        ilFileSmall.ImageSize = New Size(CInt(ilFileSmall.ImageSize.Width * dpiScale), CInt(ilFileSmall.ImageSize.Height * dpiScale))
     End Sub
 
     Private Sub ListView_DoubleClick(sender As Object, e As EventArgs) Handles livFile.DoubleClick

@@ -12,8 +12,8 @@ Public Class frmKnownFolder
         o_frmMain.CreateContextMenu(livKnownFolder)
 
         livKnownFolder.BeginUpdate()
-        Dim knownFolderArray As List(Of Guid) = ReflectionHelper.EnumConstantValues(Of Guid)(GetType(KnownFolderIdentifier))
-        For Each knownFolderEnum As Guid In knownFolderArray
+        Dim knownFolderIds As List(Of Guid) = ReflectionHelper.EnumConstantValues(Of Guid)(GetType(KnownFolderIdentifier))
+        For Each knownFolderId As Guid In knownFolderIds
             Try
                 Dim displayName As String = ""
                 Dim filePath As String = ""
@@ -21,7 +21,7 @@ Public Class frmKnownFolder
                 Dim tooltip As String = ""
                 Dim iconPath As String = ""
                 Dim iconIndex As String = ""
-                Dim knownFolder As KnownFolder = W10MPCL.KnownFolderManager.GetKnownFolder(knownFolderEnum)
+                Dim knownFolder As KnownFolder = W10MPCL.KnownFolderManager.GetKnownFolder(knownFolderId)
                 If knownFolder Is Nothing = False Then
                     filePath = knownFolder.Path
                     ' Folders that return no path are left out of the list.
@@ -45,12 +45,12 @@ Public Class frmKnownFolder
 
                         Dim iconResource As String = knownFolder.GetDefinition().IconResource
                         If iconResource <> "" Then
-                            Dim m As String() = iconResource.Split(","c)
+                            Dim iconInfo As String() = iconResource.Split(","c)
                             ' Only a "path,index" value with exactly one comma is used; any other
                             ' form leaves the icon path and index empty.
-                            If m.Length = 2 Then
-                                iconPath = m(0)
-                                iconIndex = m(1)
+                            If iconInfo.Length = 2 Then
+                                iconPath = iconInfo(0)
+                                iconIndex = iconInfo(1)
                             End If
                         Else
                             iconPath = systemDirectory + "\ImageRes.dll"

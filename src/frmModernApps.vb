@@ -129,36 +129,36 @@ Public Class frmModernApps
     Private Function GetAppPackageInfo(AppName As String) As Dictionary(Of String, String)
         Dim dictionary As New Dictionary(Of String, String)
         Try
-            Dim registryKey As RegistryKey = Registry.ClassesRoot.OpenSubKey("Local Settings\Software\Microsoft\Windows\CurrentVersion\AppModel\Repository\AppX")
-            For Each subKeyName As String In registryKey.GetSubKeyNames()
+            Dim repositoryKey As RegistryKey = Registry.ClassesRoot.OpenSubKey("Local Settings\Software\Microsoft\Windows\CurrentVersion\AppModel\Repository\AppX")
+            For Each packageKeyName As String In repositoryKey.GetSubKeyNames()
                 ' An error inside one package skips the rest of that package's applications and
                 ' moves on to the next package.
                 Try
-                    Dim registryKey2 As RegistryKey = registryKey.OpenSubKey(subKeyName & "\Applications")
-                    Dim registryKey3 As RegistryKey
-                    For Each subKeyName2 As String In registryKey2.GetSubKeyNames()
-                        registryKey3 = registryKey2.OpenSubKey(subKeyName2)
+                    Dim applicationsKey As RegistryKey = repositoryKey.OpenSubKey(packageKeyName & "\Applications")
+                    Dim applicationKey As RegistryKey
+                    For Each applicationKeyName As String In applicationsKey.GetSubKeyNames()
+                        applicationKey = applicationsKey.OpenSubKey(applicationKeyName)
                         ' A missing ApplicationName value defaults to "" and is skipped. A missing
                         ' Capabilities key throws and ends this package.
-                        Dim text As String = registryKey3.OpenSubKey("Capabilities").GetValue("ApplicationName", "")
-                        If Not text = "" Then
-                            If text.ToLower = AppName.ToLower Then
+                        Dim applicationName As String = applicationKey.OpenSubKey("Capabilities").GetValue("ApplicationName", "")
+                        If Not applicationName = "" Then
+                            If applicationName.ToLower = AppName.ToLower Then
                                 ' If DisplayName or AppID is absent, StartsWith below throws and
                                 ' this package is skipped.
-                                Dim text2 As String = registryKey3.GetValue("DisplayName")
-                                Dim text3 As String = registryKey3.GetValue("AppID")
+                                Dim displayName As String = applicationKey.GetValue("DisplayName")
+                                Dim appId As String = applicationKey.GetValue("AppID")
                                 ' Values of the form "@{...}" point into a package resource and
                                 ' are resolved to their text here.
-                                If text2.StartsWith("@{") Then
-                                    text2 = GetResourceStringFromFile.GetResourceFromIndirectString(text2)
+                                If displayName.StartsWith("@{") Then
+                                    displayName = GetResourceStringFromFile.GetResourceFromIndirectString(displayName)
                                 End If
-                                If text3.StartsWith("@{") Then
-                                    text3 = GetResourceStringFromFile.GetResourceFromIndirectString(text3)
+                                If appId.StartsWith("@{") Then
+                                    appId = GetResourceStringFromFile.GetResourceFromIndirectString(appId)
                                 End If
                                 ' Both keys are added together, so a non-empty result always has
                                 ' both, and callers only check Count.
-                                dictionary.Add("DisplayName", text2)
-                                dictionary.Add("AppID", text3)
+                                dictionary.Add("DisplayName", displayName)
+                                dictionary.Add("AppID", appId)
                                 ' The first match wins, and later packages with the same
                                 ' application name are ignored.
                                 Return dictionary
@@ -168,7 +168,7 @@ Public Class frmModernApps
                 Catch ex As Exception
                 End Try
             Next
-        Catch ex2 As Exception
+        Catch ex As Exception
         End Try
         Return dictionary
     End Function

@@ -151,10 +151,10 @@ Public Class frmWindowsApps
     ''' </summary>
     Private Function GetAppPackageInfo(ByVal AppName As String) As Dictionary(Of String, String)
         Dim info As New Dictionary(Of String, String)
-        Dim regKeyClassesRoot As RegistryKey = Registry.ClassesRoot.OpenSubKey("Local Settings\MrtCache")
-        If regKeyClassesRoot IsNot Nothing Then
-            For Each s_RootKeyName As String In regKeyClassesRoot.GetSubKeyNames()
-                Dim regKeyEachRoot As RegistryKey = regKeyClassesRoot.OpenSubKey(s_RootKeyName & "\PackageMoniker")
+        Dim regKeyMrtCache As RegistryKey = Registry.ClassesRoot.OpenSubKey("Local Settings\MrtCache")
+        If regKeyMrtCache IsNot Nothing Then
+            For Each s_RootKeyName As String In regKeyMrtCache.GetSubKeyNames()
+                Dim regKeyEachRoot As RegistryKey = regKeyMrtCache.OpenSubKey(s_RootKeyName & "\PackageMoniker")
                 If regKeyEachRoot IsNot Nothing Then
                     For Each s_eachKeyName As String In regKeyEachRoot.GetSubKeyNames()
                         Dim regKeyEach As RegistryKey = regKeyEachRoot.OpenSubKey(s_eachKeyName)
