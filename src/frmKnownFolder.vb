@@ -22,7 +22,7 @@ Public Class frmKnownFolder
                 Dim iconPath As String = ""
                 Dim iconIndex As String = ""
                 Dim knownFolder As KnownFolder = W10MPCL.KnownFolderManager.GetKnownFolder(knownFolderId)
-                If knownFolder Is Nothing = False Then
+                If knownFolder IsNot Nothing Then
                     filePath = knownFolder.Path
                     ' Folders that return no path are left out of the list.
                     If filePath <> "" Then

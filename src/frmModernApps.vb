@@ -12,7 +12,7 @@ Public Class frmModernApps
 
     Private Sub frmModernApps_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        W10MPcl.FormSetting.SetFormAllControlsFontSize(Me)
+        W10MPCL.FormSetting.SetFormAllControlsFontSize(Me)
 
         ' Runs before any item is added, so the image lists already have their scaled size when
         ' the icons are loaded.

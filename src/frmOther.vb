@@ -98,13 +98,13 @@ Public Class frmOther
         StringUpdateLangText(ItemText, 882) 'Windows 工作管理
         ' The entry runs this program's own executable and passes the enum member name as its
         ' argument, so renaming TaskManagercmd changes the text the program receives.
-        WriteListView(livOther, ItemText, System.Windows.Forms.Application.StartupPath & "\" & appName & exe, CType(EnumActionType.TaskManagercmd, EnumActionType).ToString(), "", systemDirectory & REGkeySystem & exe, REGPathEmpty, ilOtherLarge, ilOtherSmall, livOther.Groups(1))
+        WriteListView(livOther, ItemText, System.Windows.Forms.Application.StartupPath & "\" & appName & exe, EnumActionType.TaskManagercmd.ToString(), "", systemDirectory & REGkeySystem & exe, REGPathEmpty, ilOtherLarge, ilOtherSmall, livOther.Groups(1))
 
         ItemText = Language.strTaskManagerCMD
         StringUpdateLangText(ItemText, 886) 'Windows 工作管理
         ' The argument here is the member name TaskManagercmd2. It must stay distinct from
         ' TaskManagercmd so the two entries start different actions.
-        WriteListView(livOther, ItemText, System.Windows.Forms.Application.StartupPath & "\" & appName & exe, CType(EnumActionType.TaskManagercmd2, EnumActionType).ToString(), "", systemDirectory & REGkeySystem32, REGPathEmpty, ilOtherLarge, ilOtherSmall, livOther.Groups(1))
+        WriteListView(livOther, ItemText, System.Windows.Forms.Application.StartupPath & "\" & appName & exe, EnumActionType.TaskManagercmd2.ToString(), "", systemDirectory & REGkeySystem32, REGPathEmpty, ilOtherLarge, ilOtherSmall, livOther.Groups(1))
 
         ItemText = Language.strAutoPlay
         StringUpdateLangText(ItemText, 2606)

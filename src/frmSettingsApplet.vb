@@ -19,10 +19,10 @@ Public Class frmSettingsApplet
         ' The settings folder and the imageres.dll icon index both change at build 15063.
         If DetectWindowsVersion.GetBuildVersion >= 15063 Then
             strSettingsFolder = ModernApps.SettingsFolderPathNew
-            strIconIndex = CStr(316)
+            strIconIndex = "316"
         Else
             strSettingsFolder = ModernApps.SettingsFolderPath
-            strIconIndex = CStr(315)
+            strIconIndex = "315"
         End If
         ' Builds 16299 and later read one index file. Earlier builds read every XML file in the
         ' settings folder picked above.

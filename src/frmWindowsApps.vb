@@ -189,7 +189,7 @@ Public Class frmWindowsApps
 
 #Region "Sub - SetFormControlSize -設定表單控制項尺寸DPI變更大小功能"
     Private Sub SetDPIScale()
-        Call FormSetting.SetFormAllControlsFontSize(CType(Me, Form))
+        Call FormSetting.SetFormAllControlsFontSize(Me)
         Dim dScale As Single = GetDPIScale()
         ' Scales from the current size, so this must run only once per form instance or the icons
         ' grow each time. At a scale of 1.5 the 32x32 icons become 48x48 and the 16x16 icons
