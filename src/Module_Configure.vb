@@ -9,17 +9,13 @@ Module Module_Configure
     ''' </summary>
     Property ListViewMode() As View
         Get
-            Dim t As String
-            Dim t2 As View
-            t = W10MPCL.OperateRegistry.REG_SZ_GetValue(Registry.CurrentUser, configKeyName, "ListViewMode", "")
+            Dim storedMode As String = W10MPCL.OperateRegistry.REG_SZ_GetValue(Registry.CurrentUser, configKeyName, "ListViewMode", "")
 
-            If t = "List" Then
-                t2 = View.List
+            If storedMode = "List" Then
+                Return View.List
             Else
-                t2 = View.LargeIcon
+                Return View.LargeIcon
             End If
-
-            Return t2
         End Get
 
         Set(ByVal value As View)

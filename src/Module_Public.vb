@@ -17,50 +17,50 @@ Module Module_Public
         If DisplayName = "" Then : Exit Sub : End If
         ' Subitem order is relied on elsewhere: 1 is the path and 2 the arguments used to launch,
         ' and 4 and 5 are returned in selection mode.
-        Dim listViewItem1Str(5) As String
-        listViewItem1Str(0) = DisplayName
-        listViewItem1Str(1) = FilePath
-        listViewItem1Str(2) = Arg
-        listViewItem1Str(3) = InfoTip
-        listViewItem1Str(4) = IconPath
-        listViewItem1Str(5) = IconIndex
-        Dim listViewItem1 As ListViewItem
+        Dim Items(5) As String
+        Items(0) = DisplayName
+        Items(1) = FilePath
+        Items(2) = Arg
+        Items(3) = InfoTip
+        Items(4) = IconPath
+        Items(5) = IconIndex
+        Dim Item As ListViewItem
         If ListViewGroupName Is Nothing Then
-            listViewItem1 = New ListViewItem(listViewItem1Str)
+            Item = New ListViewItem(Items)
 
         Else
-            listViewItem1 = New ListViewItem(listViewItem1Str, ListViewGroupName)
+            Item = New ListViewItem(Items, ListViewGroupName)
 
         End If
-        listViewItem1.ToolTipText = listViewItem1Str(3)
+        Item.ToolTipText = Items(3)
         Dim iconIndexI As Integer = 0
         ' A non-numeric icon index leaves 0, the file's first icon.
-        If IsNumeric(listViewItem1Str(5)) Then
-            iconIndexI = CType(listViewItem1Str(5), Integer)
+        If IsNumeric(Items(5)) Then
+            iconIndexI = CType(Items(5), Integer)
         End If
-        Dim iconL As Icon = W10MPCL.MyClsIcon.ExtractSpecifiedSizeIconByDPI(listViewItem1Str(4), iconIndexI, 32)
+        Dim iconL As Icon = W10MPCL.MyClsIcon.ExtractSpecifiedSizeIconByDPI(Items(4), iconIndexI, 32)
         If iconL Is Nothing Then
             ' When the icon cannot be extracted, the target file's default icon is used instead.
-            iconL = W10MPCL.MyClsIcon.GetFileFolderDefaultIcon(listViewItem1Str(1), W10MPCL.MyClsIcon.IconSize.Large)
+            iconL = W10MPCL.MyClsIcon.GetFileFolderDefaultIcon(Items(1), W10MPCL.MyClsIcon.IconSize.Large)
         End If
 
-        Dim iconS As Icon = W10MPCL.MyClsIcon.ExtractSpecifiedSizeIconByDPI(listViewItem1Str(4), iconIndexI, 16)
+        Dim iconS As Icon = W10MPCL.MyClsIcon.ExtractSpecifiedSizeIconByDPI(Items(4), iconIndexI, 16)
         If iconS Is Nothing Then
-            iconS = W10MPCL.MyClsIcon.GetFileFolderDefaultIcon(listViewItem1Str(1), W10MPCL.MyClsIcon.IconSize.small)
+            iconS = W10MPCL.MyClsIcon.GetFileFolderDefaultIcon(Items(1), W10MPCL.MyClsIcon.IconSize.small)
         End If
 
         If Not iconL Is Nothing Then
             ImageListLargeName.Images.Add(iconL)
             ' Each icon is appended, so the newest image is at Count - 1.
-            listViewItem1.ImageIndex = ImageListLargeName.Images.Count - 1
+            Item.ImageIndex = ImageListLargeName.Images.Count - 1
         End If
 
         If Not iconS Is Nothing Then
             ImageListSmallName.Images.Add(iconS)
-            listViewItem1.ImageIndex = ImageListSmallName.Images.Count - 1
+            Item.ImageIndex = ImageListSmallName.Images.Count - 1
         End If
 
-        listViewName.Items.Add(listViewItem1)
+        listViewName.Items.Add(Item)
     End Sub
 
     Public Sub ProcessStart(ByVal FileName As String, Optional ByVal Arg As String = "")

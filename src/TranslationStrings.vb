@@ -49,24 +49,24 @@ Public Class TranslationStrings
         Dim OS_Language As String = MultiLanguage.CurrentLanguage
         If OS_Language <> MultiLanguage.LanguageType.PortuguesBr.ToString Then
             ' Resource files are looked up in the system directory, not in the Windows folder.
-            Dim winDir As String = System.Environment.SystemDirectory
+            Dim systemDir As String = System.Environment.SystemDirectory
 
             ' Each call receives the field's current Portuguese text as its last argument, so
             ' these lines depend on the assignments above.
-            SystemTools = GetResourceFromStringID(Path.Combine(winDir, "control.exe"), 190, SystemTools)
+            SystemTools = GetResourceFromStringID(Path.Combine(systemDir, "control.exe"), 190, SystemTools)
             FileSystem = "Sistema de arquivos"
             SecurityMaintenance = "Centro de Ações"
-            NetworkInternet = GetResourceFromStringID(Path.Combine(winDir, "netshell.dll"), 23, NetworkInternet)
-            HardwareSound = GetResourceFromStringID(Path.Combine(winDir, "shell32.dll"), 21, HardwareSound)
-            Personalization = GetResourceFromStringID(Path.Combine(winDir, "shell32.dll"), 1, Personalization)
-            EaseOfAccess = GetResourceFromStringID(Path.Combine(winDir, "shell32.dll"), 300, EaseOfAccess)
-            ProgramsFeatures = GetResourceFromStringID(Path.Combine(winDir, "appwiz.cpl"), 12327, ProgramsFeatures)
-            TabletPCSettings = GetResourceFromStringID(Path.Combine(winDir, "tpcpl.exe"), 10101, TabletPCSettings)
-            ColorsAndAppearance = GetResourceFromStringID(Path.Combine(winDir, "shell32.dll"), 5, ColorsAndAppearance)
-            SyncCenter = GetResourceFromStringID(Path.Combine(winDir, "Pfsvopt.dll"), 3000, SyncCenter)
-            PowerOptions = GetResourceFromStringID(Path.Combine(winDir, "powercpl.dll"), 1, PowerOptions)
-            SystemConfiguration = GetResourceFromStringID(Path.Combine(winDir, "mmc.exe"), 8000, SystemConfiguration)
-            RegionAndLanguage = GetResourceFromStringID(Path.Combine(winDir, "shell32.dll"), 803, RegionAndLanguage)
+            NetworkInternet = GetResourceFromStringID(Path.Combine(systemDir, "netshell.dll"), 23, NetworkInternet)
+            HardwareSound = GetResourceFromStringID(Path.Combine(systemDir, "shell32.dll"), 21, HardwareSound)
+            Personalization = GetResourceFromStringID(Path.Combine(systemDir, "shell32.dll"), 1, Personalization)
+            EaseOfAccess = GetResourceFromStringID(Path.Combine(systemDir, "shell32.dll"), 300, EaseOfAccess)
+            ProgramsFeatures = GetResourceFromStringID(Path.Combine(systemDir, "appwiz.cpl"), 12327, ProgramsFeatures)
+            TabletPCSettings = GetResourceFromStringID(Path.Combine(systemDir, "tpcpl.exe"), 10101, TabletPCSettings)
+            ColorsAndAppearance = GetResourceFromStringID(Path.Combine(systemDir, "shell32.dll"), 5, ColorsAndAppearance)
+            SyncCenter = GetResourceFromStringID(Path.Combine(systemDir, "Pfsvopt.dll"), 3000, SyncCenter)
+            PowerOptions = GetResourceFromStringID(Path.Combine(systemDir, "powercpl.dll"), 1, PowerOptions)
+            SystemConfiguration = GetResourceFromStringID(Path.Combine(systemDir, "mmc.exe"), 8000, SystemConfiguration)
+            RegionAndLanguage = GetResourceFromStringID(Path.Combine(systemDir, "shell32.dll"), 803, RegionAndLanguage)
             ' Only the text before the first parenthesis is kept. For example, "Region (Format)"
             ' becomes "Region ", with the trailing space left in place.
             If RegionAndLanguage.Contains("(") Then
