@@ -9,7 +9,7 @@ Public Class frmDevices
     ''' </summary>
     Public Shared objFrmMain As frmMain
 
-    Private Sub frmDevices_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmDevice_Load(sender As Object, e As EventArgs) Handles Me.Load
         W10MPCL.FormSetting.SetFormAllControlsFontSize(Me)
         ' This must come before the item calls, because changing an ImageList's size drops any
         ' images already added.
